@@ -3,6 +3,7 @@ Imports System.IO
 Public Class frmipawnservice
 
     Dim SaveDirectory As String = "C:\iPawnService"
+    Dim UpdateServer As String = System.Configuration.ConfigurationManager.AppSettings("UpdateServer")
     Dim NewVersion As String
     Dim strValue() As String
 
@@ -34,7 +35,7 @@ Public Class frmipawnservice
 
     Private Sub bttnCheckVersion_Click(sender As Object, e As EventArgs) Handles bttnCheckVersion.Click
         Try
-            My.Computer.Network.DownloadFile("https://www.updates.example/demo/patch/ipawn/Version.txt", Application.StartupPath & "\Version.txt", "", "", False, 3000, True)
+            My.Computer.Network.DownloadFile(UpdateServer & "Version.txt", Application.StartupPath & "\Version.txt", "", "", False, 3000, True)
             read_Version()
             bttnCheckVersion.Enabled = False
             bttnDownload.Enabled = True
@@ -77,7 +78,7 @@ Public Class frmipawnservice
             bttnDownload.Refresh()
             txtFileList.Text &= vbNewLine & vbNewLine & "----------------------------" & vbNewLine & "ดาวน์โหลดไฟล์... "
             For i As Integer = 1 To strValue.Length - 1
-                My.Computer.Network.DownloadFile("https://www.updates.example/demo/patch/ipawn/" & NewVersion & "/" & strValue(i), Application.StartupPath & "\" & NewVersion & "\" & strValue(i), "", "", False, 3000, True)
+                My.Computer.Network.DownloadFile(UpdateServer & NewVersion & "/" & strValue(i), Application.StartupPath & "\" & NewVersion & "\" & strValue(i), "", "", False, 3000, True)
                 txtFileList.Text &= vbNewLine & strValue(i)
                 txtFileList.SelectionStart = txtFileList.Text.Length
                 txtFileList.ScrollToCaret()
