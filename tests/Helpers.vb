@@ -72,11 +72,13 @@ Public MustInherit Class UpdaterTest
                         If text IsNot Nothing Then
                             said.Add(CStr(text.GetValue(dialog)))
                             dialog.DialogResult = DialogResult.OK
-                        Else
+                        ElseIf left.Count > 0 Then
                             said.Add("browser")
-                            If left.Count = 0 Then dialog.DialogResult = DialogResult.Cancel : Exit For
                             Form.FolderBrowserDialog1.SelectedPath = left.Dequeue()
                             dialog.DialogResult = DialogResult.OK
+                        Else
+                            said.Add("browser")
+                            dialog.DialogResult = DialogResult.Cancel
                         End If
                         Exit For
                     Next
