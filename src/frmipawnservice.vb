@@ -7,7 +7,7 @@ Public Class frmipawnservice
     Dim NewVersion As String
     Dim strValue() As String
 
-    Private Sub frmiserv_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmipawnservice_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         Try
             If (e.KeyCode = Keys.D And e.Control = True) Then
@@ -21,7 +21,7 @@ Public Class frmipawnservice
 
     End Sub
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmipawnservice_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             'Fix SSL Error ในระบบ Windows ขะ XP
             System.Net.ServicePointManager.Expect100Continue = True
