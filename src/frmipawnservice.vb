@@ -118,7 +118,7 @@ Public Class frmipawnservice
                         Continue For
                     End If
                 End If
-                System.IO.File.Copy(System.IO.Path.Combine(SourceFile), System.IO.Path.Combine(DestinationFile), True)
+                System.IO.File.Copy(SourceFile, DestinationFile, True)
             Next
             bttnUpdate.Text = " อัพเดทโปรแกรมเสร็จสมบูรณ์"
             bttnUpdate.Enabled = False
