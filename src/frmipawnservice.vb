@@ -162,7 +162,7 @@ Public Class frmipawnservice
         Dim btn As Button = DirectCast(sender, Button)
 
         If btn.Enabled Then
-            btn.BackColor = Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(90, Byte), Integer), CType(CType(180, Byte), Integer))
+            btn.BackColor = Color.FromArgb(0, 90, 180)
         Else
             btn.BackColor = Color.Silver
         End If
