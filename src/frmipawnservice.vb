@@ -48,10 +48,8 @@ Public Class frmipawnservice
     Sub read_Version()
         Try
             Dim SR As New StreamReader(Application.StartupPath & "\Version.txt", System.Text.Encoding.UTF8)
-            Dim temp As String
             While SR.Peek <> -1
-                temp = SR.ReadToEnd
-                strValue = temp.Split(",")
+                strValue = SR.ReadToEnd.Split(",")
                 NewVersion = strValue(0)
             End While
             SR.Close()
